@@ -115,7 +115,7 @@ Public Class Form1
                 ' licencevalidto so the original expiry survives when the grid value is
                 ' overwritten.
                 .CommandText = "SELECT devices.*, date(DATE_ADD(devices.licencevalidto ,INTERVAL devices.licenseperiod MONTH))  as EEEE,Date(details.License_date) as License_date, " &
-                " trim(details.Tax_number) as PIB, splitMe(details.name) as Name,devices.licencevalidto as ROK FROM devices left outer JOIN details ON devices.model=details.Model AND devices.serial_number=details.Serial_number" & sSQL
+                " trim(details.Tax_number) as PIB, splitMe(details.name) as name,devices.licencevalidto as ROK FROM devices left outer JOIN details ON devices.model=details.Model AND devices.serial_number=details.Serial_number" & sSQL
                 .Parameters.AddWithValue("@partnerid", tsUsers.SelectedItem(0))
 
             End With

@@ -12,7 +12,7 @@ Public Class frmDetaljiIstorija
         Try
             Try
 
-                Dim MySQLCNN_log = New MySqlConnection(_MySQLCNN_fenvirix)
+                Dim MySQLCNN_log = New MySqlConnection(_MySQLCNN_donca)
                 MySQLCNN_log.Open()
                 Dim ds As New DataSet
                 If MySQLCNN_log.State = ConnectionState.Open Then

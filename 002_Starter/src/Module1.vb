@@ -9,6 +9,7 @@ Module Module1
     Public _MySQLCNN_donca As String = "s8e8L2iDXS6IvH8J6M54oaTKLTE8gDTUBGXTeQ7kvr1367WeOIV/mYKEXfIZc2s9aYHAdwWfzhFMNj+k/S7JHUWRSFnmGfUbVmUCgz9wJEUgJKrbR+jqmp5TyQxmFkm9GAIg98oVYRo="
 
     Sub main()
+        If My.Settings.MySQLCNN_donca <> "" Then _MySQLCNN_donca = My.Settings.MySQLCNN_donca
         Try
             If File.Exists(My.Application.Info.DirectoryPath + "\ZenraNo.exe") Then
                 Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(My.Application.Info.DirectoryPath + "\ZenraNo.exe")

@@ -43,6 +43,14 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public ReadOnly Property MySQLCNN_donca() As String
+            Get
+                Return CType(Me("MySQLCNN_donca"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
