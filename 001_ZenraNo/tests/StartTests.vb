@@ -1,0 +1,69 @@
+Imports ZenraNo
+
+''' <summary>Job 1 and 15: sign in, Form1, sign out.</summary>
+Public Class StartTests
+    Public Sub New()
+        TestDb.Reset()
+        TestDb.Seed()
+    End Sub
+
+    Private Shared Function SignIn(user As String, password As String) As Func(Of Boolean)
+        Return Function()
+                   Dim f As frmLogin = Find(Of frmLogin)()
+                   If f Is Nothing Then Return False
+                   f.txtKorisnik.Text = user
+                   f.txtLozinka.Text = password
+                   f.BeginInvoke(New Action(AddressOf f.cmdPrijava.PerformClick))
+                   Return True
+               End Function
+    End Function
+
+    <Fact>
+    Public Sub SignInOpensForm1WithThePartnersDevicesAndSignOutReturnsToSignIn()
+        Dim rows As Integer = -1
+        Dim toolbar As String = ""
+        Run(AddressOf Module1.Main,
+            SignIn("partner1", "lozinka1"),
+            Function()
+                Dim f As Form1 = Find(Of Form1)()
+                If f Is Nothing Then Return False
+                rows = f.dgvZakupci.RowCount
+                toolbar = f.tsKorisnik.Text
+                f.BeginInvoke(New Action(AddressOf f.ToolStripButton3.PerformClick))
+                Return True
+            End Function,
+            Function()
+                Dim f As frmLogin = Find(Of frmLogin)()
+                If f Is Nothing Then Return False
+                f.BeginInvoke(New Action(AddressOf f.Button1.PerformClick))
+                Return True
+            End Function)
+        Assert.Equal(2, rows)
+        Assert.Equal("Partner Jedan DOO", toolbar)
+        Assert.Equal("1#Partner Jedan DOO#partner1#Partner Jedan DOO, Beograd", sKorisnik)
+        Assert.False(bIsAdminOn)
+    End Sub
+
+    <Fact>
+    Public Sub WrongOrEmptyEntryIsRefusedAndTheWindowStays()
+        Dim messages As New List(Of String)
+        Dim dismiss As Func(Of Boolean) = Function()
+                                             Dim m As String = MessageText()
+                                             If m Is Nothing Then Return False
+                                             messages.Add(m)
+                                             Return Answer(DialogResult.OK)
+                                         End Function
+        Run(AddressOf Module1.Main,
+            SignIn("partner1", "pogresna"), dismiss,
+            SignIn("", ""), dismiss,
+            Function()
+                Dim f As frmLogin = Find(Of frmLogin)()
+                If f Is Nothing Then Return False
+                f.BeginInvoke(New Action(AddressOf f.Button1.PerformClick))
+                Return True
+            End Function)
+        Assert.Equal({"Pogrešno korisničko ime ili lozinka!", "Pogrešno korisničko ime ili lozinka!"}, messages)
+        Assert.Equal("", sKorisnik)
+        Assert.Empty(Application.OpenForms.OfType(Of Form1))
+    End Sub
+End Class

@@ -1,0 +1,56 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives the program's own windows from a timer on the test's thread, as a user would: each
+''' step is tried on every tick until it returns True. Steps start clicks with BeginInvoke, so a
+''' dialog that a click opens runs in its own loop and the next step can answer it.
+''' </summary>
+Public Module Ui
+    Public Sub Run(start As Action, ParamArray steps() As Func(Of Boolean))
+        Dim i As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               If i < steps.Length AndAlso steps(i)() Then i += 1
+                           End Sub
+        t.Start()
+        Try
+            start()
+        Finally
+            t.Dispose()
+        End Try
+        Assert.Equal(steps.Length, i)
+    End Sub
+
+    ''' <summary>The shown window of type T on this thread, or Nothing.</summary>
+    Public Function Find(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible AndAlso Not f.InvokeRequired)
+    End Function
+
+    ''' <summary>The text of the message box that is shown, or Nothing.</summary>
+    Public Function MessageText() As String
+        Dim f As Form = MessageForm()
+        If f Is Nothing Then Return Nothing
+        Return f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+    End Function
+
+    ''' <summary>Answers the message box that is shown; False while none is.</summary>
+    Public Function Answer(result As DialogResult) As Boolean
+        Dim f As Form = MessageForm()
+        If f Is Nothing Then Return False
+        f.DialogResult = result
+        Return True
+    End Function
+
+    Private Function MessageForm() As Form
+        Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+    End Function
+
+    ''' <summary>A private field or handler of the program's own classes.</summary>
+    Public Function Field(o As Object, name As String) As Object
+        Return o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    Public Sub CallPrivate(o As Object, name As String, ParamArray args() As Object)
+        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
+    End Sub
+End Module
