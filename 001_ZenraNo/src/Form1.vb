@@ -418,9 +418,9 @@ Public Class Form1
         TabControl1.SelectedTab = TabPage3
         CreatePorudzbineDS()
 
-        firstTabInt()
 
         TabControl1.SelectedTab = TabPage2
+        firstTabInt()
         ResizeCols2(dgvZakupci)
 
         ' After ResizeCols2 the four period columns get a fixed 40-pixel width, and the name

@@ -38,7 +38,7 @@ Module Module1
     Public Sub InitializeComboUsers(oCombo As ComboBox, Optional ByVal bAllDataRow As String = "")
         Dim ds As DataSet
         If bIsAdminOn Then
-            ds = GetDS("SELECT 0 AS partnerid, 'Svi partneri' AS FullName UNION ALL (SELECT partnerid, FullName FROM partnerlogin ORDER BY FullName)")
+            ds = GetDS("SELECT 0 AS partnerid, 'Svi partneri' AS FullName UNION ALL SELECT partnerid, FullName FROM partnerlogin ORDER BY partnerid")
         Else
             ds = GetDS("SELECT partnerid, FullName FROM partnerlogin WHERE partnerid=@partnerid", "@partnerid", sKorisnik.Split("#")(0))
         End If

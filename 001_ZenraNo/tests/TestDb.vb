@@ -39,3 +39,15 @@ Public Module TestDb
              "INSERT INTO details VALUES ('WP50MX','234567','Prodavnica Jedan\nUlica 1, Beograd','101234567','SAM1','FW 1.2','1500','2027-03-15','2026-12-14 10:00:00','2026-02-01');")
     End Sub
 End Module
+
+Public Module Forms
+    ''' <summary>Form1 shown for partner 1 (or the admin, partner 2), as the sign-in leaves it.</summary>
+    Public Function OpenForm1(Optional admin As Boolean = False) As ZenraNo.Form1
+        ZenraNo.Module1.sKorisnik = If(admin, "2#Admin#admin#Admin, Beograd", "1#Partner Jedan DOO#partner1#Partner Jedan DOO, Beograd")
+        ZenraNo.Module1.bIsAdminOn = admin
+        Dim f As New ZenraNo.Form1
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+End Module
