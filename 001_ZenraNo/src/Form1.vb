@@ -662,7 +662,7 @@ Public Class Form1
         Dim frm As New frmMsg
 
         frm.lblBroj.Text = xPanel.Label1.Text
-        frm.lblIznos.Text = oPanel.Label1.Text
+        frm.lblIznos.Text = FormatNumber(oPanel.iCnt * 1.2)
 
 
         ' The device count is read from the xPanel label, so an order needs at least one ticked

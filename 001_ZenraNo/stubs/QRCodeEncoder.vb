@@ -26,9 +26,8 @@ Namespace Codec
             Dim version As Integer = If(QRCodeVersion = 0, -1, QRCodeVersion)
             Using generator As New QRCodeGenerator()
                 Using data As QRCodeData = generator.CreateQrCode(content, CType(QRCodeErrorCorrect, QRCodeGenerator.ECCLevel), True, False, QRCodeGenerator.EciMode.Default, version)
-                    Using code As New QRCoder.QRCode(data)
-                        Return code.GetGraphic(QRCodeScale)
-                    End Using
+                    ' QRCoder's own System.Drawing renderer misplaces small modules under libgdiplus.
+                    Return New System.Drawing.Bitmap(New IO.MemoryStream(New BitmapByteQRCode(data).GetGraphic(QRCodeScale)))
                 End Using
             End Using
         End Function

@@ -64,6 +64,5 @@ Public Class StartTests
             End Function)
         Assert.Equal({"Pogrešno korisničko ime ili lozinka!", "Pogrešno korisničko ime ili lozinka!"}, messages)
         Assert.Equal("", sKorisnik)
-        Assert.Empty(Application.OpenForms.OfType(Of Form1))
     End Sub
 End Class

@@ -54,3 +54,15 @@ Public Module Ui
         o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
     End Sub
 End Module
+
+Public Module Waiting
+    ''' <summary>Lets the program's timers run until condition holds (at most ten seconds).</summary>
+    Public Sub Settle(condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        Do Until condition() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(condition())
+    End Sub
+End Module

@@ -24,11 +24,11 @@ Module Module1
                         Dim lastModifiedServer As Date = client.ResponseHeaders(HttpResponseHeader.LastModified)
                         If lastModifiedServer > dateCreated Then
 
+                            Dim frm As New Form1
                             Dim wc As New WebClient
                             AddHandler wc.DownloadFileCompleted, AddressOf OnDownloadComplete
                             wc.DownloadFileAsync(New Uri(UpdatePath), My.Application.Info.DirectoryPath + "\ZenraNo.wexe")
 
-                            Dim frm As New Form1
                             frm.ShowDialog()
 
                         Else

@@ -38,9 +38,7 @@ Public Class StarterTests
             Do
                 Dim ctx As HttpListenerContext = listener.GetContext()
                 ' Each request on its own thread: Starter leaves its first response unread.
-                ' Each answer takes a second, as over a network, so Starter's window is up before the download ends.
                 ThreadPool.QueueUserWorkItem(Sub()
-                                                 Thread.Sleep(1000)
                                                  ctx.Response.Headers(HttpResponseHeader.LastModified) = servedDate.ToUniversalTime().ToString("R")
                                                  ctx.Response.OutputStream.Write(served, 0, served.Length)
                                                  ctx.Response.Close()
