@@ -1370,6 +1370,9 @@ Public Class Form1
             ' Hiding rows needs the currency manager suspended, because the grid refuses to make
             ' the row at the current binding position invisible.
             Dim bm As CurrencyManager = BindingContext(dgvZakupci.DataSource)
+            ' Mono refuses to hide the row at the binding position even while binding is suspended,
+            ' so the position first moves to the first row that stays.
+            bm.Position = Math.Max(0, dgvZakupci.Rows.Cast(Of DataGridViewRow).ToList.FindIndex(Function(r) r.Cells(lblSearch.Tag).Value.ToString().ToLower().Contains(txtSearch.Text.ToLower())))
             bm.SuspendBinding()
 
             For Each row As DataGridViewRow In dgvZakupci.Rows

@@ -63,6 +63,12 @@ Public Class DeviceTests
         Assert.True(Row("234567").Visible)
         Assert.False(Row("123456").Visible)
         Assert.Equal("ukupan broj uredjaja 1", f.lblBrojUredjaja.Text)
+        ' The row the grid stands on is hidden as well.
+        f.dgvZakupci.CurrentCell = Row("234567").Cells("serial_number")
+        f.txtSearch.Text = "1234"
+        Assert.False(Row("234567").Visible)
+        Assert.True(Row("123456").Visible)
+        Assert.Equal("ukupan broj uredjaja 1", f.lblBrojUredjaja.Text)
 
         ' A checkbox column is not a search column.
         CallPrivate(f, "dgvZakupci_CellMouseDown", f.dgvZakupci, New DataGridViewCellMouseEventArgs(f.dgvZakupci.Columns("1m").Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
