@@ -150,6 +150,8 @@ Public Class DeviceTests
                 frm.BeginInvoke(New Action(AddressOf frm.Button1.PerformClick))
                 Return True
             End Function)
+        ' Mono's finalizer fails on a DateTimePicker whose form was left undisposed.
+        frm.Dispose()
         Assert.Equal({"DP150MX", "WP50MX", "FP700MX", "Proverite format serijskog broja!",
                       "Prodavnica Jedan Ulica 1, Beograd|101234567|" & #2/1/2026#.ToShortDateString,
                       "Uredjaj WP50MX SN 234567 uspešno dodat!"}, shown)
@@ -166,6 +168,7 @@ Public Class DeviceTests
         frm.DateTimePicker1.Value = #3/1/2026#
         Assert.Equal(#3/1/2026#.ToShortDateString, frm.Label8.Text)
         frm.Close()
+        frm.Dispose()
     End Sub
 
     <Fact>

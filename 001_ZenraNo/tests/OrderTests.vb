@@ -141,4 +141,31 @@ Public Class OrderTests
         Assert.Equal(qr, Decode(New Bitmap(IO.Path.Combine(dir, "1q.png"))))
         Assert.Equal("160-0000000000000-00", IO.File.ReadAllText(IO.Path.Combine(dir, "tr.txt")))
     End Sub
+
+    <Fact>
+    Public Sub PrintingTheSlipSendsItToThePrinter()
+        TwoOrders()
+        Dim before As Date = Now
+        Dim v As frmVirman = Nothing
+        Run(Sub() f.Button3.PerformClick(),
+            Function()
+                v = Find(Of frmVirman)()
+                If v Is Nothing Then Return False
+                v.BeginInvoke(New Action(AddressOf v.Button1.PerformClick))
+                Return True
+            End Function,
+            Function()
+                Dim d As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                If d Is Nothing Then Return False
+                d.DialogResult = DialogResult.OK
+                Return True
+            End Function,
+            Function()
+                v.Close()
+                Return True
+            End Function)
+        ' The default printer is the CUPS PDF printer (README), which writes to ~/PDF.
+        Dim pdfs As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Settle(Function() IO.Directory.Exists(pdfs) AndAlso IO.Directory.GetFiles(pdfs, "*.pdf").Any(Function(p) IO.File.GetLastWriteTime(p) >= before.AddSeconds(-1)))
+    End Sub
 End Class

@@ -6,12 +6,14 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Module TestDb
     Public Const Cnn As String = "Server=localhost;Port=3306;Database=zenrano_test;Uid=zenrano;Pwd=zenrano;CharSet=utf8mb4;SslMode=None"
+    ''' <summary>The folder the tests were built to.</summary>
+    Public ReadOnly Bin As String = IO.Path.GetDirectoryName(GetType(TestDb).Assembly.Location)
 
     Public Sub Reset()
         Using c As New MySqlConnection(Cnn.Replace("Database=zenrano_test;", ""))
             c.Open()
             Call New MySqlCommand("DROP DATABASE IF EXISTS zenrano_test; CREATE DATABASE zenrano_test CHARACTER SET utf8mb4; USE zenrano_test;", c).ExecuteNonQuery()
-            Call New MySqlScript(c, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql"))).Execute()
+            Call New MySqlScript(c, IO.File.ReadAllText(IO.Path.Combine(Bin, "schema.sql"))).Execute()
         End Using
         ZenraNo.Module1._MySQLCNN_donca = Cnn
         ZenraNo.Module1.sKorisnik = ""

@@ -56,9 +56,9 @@ Public Module Ui
 End Module
 
 Public Module Waiting
-    ''' <summary>Lets the program's timers run until condition holds (at most ten seconds).</summary>
+    ''' <summary>Lets the program's timers run until condition holds (at most twenty seconds).</summary>
     Public Sub Settle(condition As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(10)
+        Dim until As Date = Now.AddSeconds(20)
         Do Until condition() OrElse Now > until
             Application.DoEvents()
             Threading.Thread.Sleep(10)

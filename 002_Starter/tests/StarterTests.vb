@@ -17,14 +17,13 @@ Public Class StarterTests
     Public Sub New()
         TestDb.Reset()
         Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+        For Each f As String In Directory.GetFiles(TestDb.Bin)
             If f.EndsWith(".dll") OrElse f.EndsWith("Starter.exe") OrElse f.EndsWith("ZenraNo.exe") Then File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
         Next
         ' Starter's own setting, encrypted with its own encrypter, points it at the test database.
+        Dim config As String = File.ReadAllText(Path.Combine(TestDb.Bin, "Starter.exe.config"))
         File.WriteAllText(Path.Combine(dir, "Starter.exe.config"),
-            File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Starter.exe.config")).Replace(
-                Text.RegularExpressions.Regex.Match(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Starter.exe.config")), "<value>(.*)</value>").Groups(1).Value,
-                New Starter.HillScoresEncrypter().Encrypt(TestDb.Cnn)))
+            config.Replace(Text.RegularExpressions.Regex.Match(config, "<value>(.*)</value>").Groups(1).Value, New Starter.HillScoresEncrypter().Encrypt(TestDb.Cnn)))
         Dim port As Integer = New Random().Next(20000, 40000)
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
         listener.Start()
