@@ -582,9 +582,9 @@ Public Class Form1
 
             Dim sModel As String = "DP150MX"
 
-            If dgvZakupci.SelectedRows(0).Cells("model").Value.ToString.StartsWith("WP") Then
+            If dgvZakupci.Rows(e.RowIndex).Cells("model").Value.ToString.StartsWith("WP") Then
                 sModel = "WP50MX"
-            ElseIf dgvZakupci.SelectedRows(0).Cells("model").Value.ToString.StartsWith("DP") Then
+            ElseIf dgvZakupci.Rows(e.RowIndex).Cells("model").Value.ToString.StartsWith("DP") Then
                 sModel = sModel
             Else
                 sModel = "FP700MX"
@@ -600,8 +600,8 @@ Public Class Form1
                     .Connection = dbConn
                     .CommandType = CommandType.Text
                     .CommandText = "SELECT * from details where serial_number=@serial_number and model=@model"
-                    .Parameters.AddWithValue("@serial_number", dgvZakupci.SelectedRows(0).Cells("serial_number").Value)
-                    .Parameters.AddWithValue("@model", dgvZakupci.SelectedRows(0).Cells("model").Value)
+                    .Parameters.AddWithValue("@serial_number", dgvZakupci.Rows(e.RowIndex).Cells("serial_number").Value)
+                    .Parameters.AddWithValue("@model", dgvZakupci.Rows(e.RowIndex).Cells("model").Value)
                 End With
                 Dim dbAdapter As New MySqlDataAdapter(dbCmd)
                 dbAdapter.Fill(ds, "StrucneSpreme")

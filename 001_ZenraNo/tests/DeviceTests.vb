@@ -45,6 +45,8 @@ Public Class DeviceTests
         Assert.Equal(current, Row("234567").Cells("12m").Style.BackColor)
         Assert.Equal(Color.Red, Row("234567").Cells("licencevalidto").Style.BackColor)
         Assert.NotEqual(Color.Red, Row("123456").Cells("licencevalidto").Style.BackColor)
+        ' The row the grid opens on shows its details too.
+        Assert.Equal(If(f.dgvZakupci.Rows(0).Cells("serial_number").Value = "234567", "FW 1.2", "/"), f.lblFW.Text)
 
         f.dgvZakupci.CurrentCell = Row("234567").Cells("serial_number")
         Assert.Equal("101234567" & vbNewLine & "SAM1", f.lblSE.Text)
