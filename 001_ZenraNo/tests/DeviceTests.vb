@@ -104,7 +104,7 @@ Public Class DeviceTests
         f.Button2.PerformClick()
         Assert.True(Row("123456").Cells("3m").Value)
         Assert.True(Row("234567").Cells("12m").Value)
-        Assert.Equal(1, f.dgvZakupci.Rows.Cast(Of DataGridViewRow).Sum(Function(r) {"1m", "3m", "6m", "12m"}.Count(Function(c) r.Cells(c).Value) - 1) + 1)
+        Assert.All(f.dgvZakupci.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(1, {"1m", "3m", "6m", "12m"}.Count(Function(c) r.Cells(c).Value)))
         Assert.Equal(2850D + 10200D, CType(Field(f, "oPanel"), ctrlPanel2).iCnt)
         Assert.Equal(2D, CType(Field(f, "xPanel"), ctrlPanel2).iCnt)
     End Sub
@@ -131,12 +131,7 @@ Public Class DeviceTests
                 frm.BeginInvoke(New Action(AddressOf frm.cmdSave.PerformClick))
                 Return True
             End Function,
-            Function()
-                Dim m As String = MessageText()
-                If m Is Nothing Then Return False
-                shown.Add(m)
-                Return Answer(DialogResult.OK)
-            End Function,
+            Reply(shown, DialogResult.OK),
             Function()
                 frm.cmbTip.Text = "WP50MX"
                 frm.TextBox1.Text = "234567"
@@ -144,11 +139,8 @@ Public Class DeviceTests
                 frm.BeginInvoke(New Action(AddressOf frm.cmdSave.PerformClick))
                 Return True
             End Function,
+            Reply(shown, DialogResult.OK),
             Function()
-                Dim m As String = MessageText()
-                If m Is Nothing Then Return False
-                shown.Add(m)
-                Answer(DialogResult.OK)
                 frm.BeginInvoke(New Action(AddressOf frm.Button1.PerformClick))
                 Return True
             End Function)
@@ -178,15 +170,9 @@ Public Class DeviceTests
         f.ToolStripButton1.PerformClick()
         f.dgvZakupci.CurrentCell = Row("123456").Cells("serial_number")
         Dim shown As New List(Of String)
-        Dim reply = Function(result As DialogResult) Function()
-                                                         Dim m As String = MessageText()
-                                                         If m Is Nothing Then Return False
-                                                         shown.Add(m)
-                                                         Return Answer(result)
-                                                     End Function
-        Run(Sub() f.Button5.PerformClick(), reply(DialogResult.No))
+        Run(Sub() f.Button5.PerformClick(), Reply(shown, DialogResult.No))
         Assert.Equal(1L, TestDb.Exec("SELECT partnerid FROM devices WHERE serial_number='123456'"))
-        Run(Sub() f.Button5.PerformClick(), reply(DialogResult.Yes), reply(DialogResult.OK), reply(DialogResult.OK))
+        Run(Sub() f.Button5.PerformClick(), Reply(shown, DialogResult.Yes), Reply(shown, DialogResult.OK), Reply(shown, DialogResult.OK))
         Assert.Equal("Uredjaj je pasiviziran!", shown.Last())
         Assert.Equal(0L, TestDb.Exec("SELECT partnerid FROM devices WHERE serial_number='123456'"))
     End Sub

@@ -56,13 +56,9 @@ Public Class OrderTests
         f.Close()
         f = OpenForm1()
         f.ToolStripButton1.PerformClick()
-        Dim shown As String = Nothing
-        Run(Sub() f.Button1.PerformClick(),
-            Function()
-                shown = MessageText()
-                Return shown IsNot Nothing AndAlso Answer(DialogResult.OK)
-            End Function)
-        Assert.Equal("Morate dodati bar jedan uredjaj!", shown)
+        Dim shown As New List(Of String)
+        Run(Sub() f.Button1.PerformClick(), Reply(shown, DialogResult.OK))
+        Assert.Equal({"Morate dodati bar jedan uredjaj!"}, shown)
         Assert.Equal(0L, TestDb.Exec("SELECT COUNT(*) FROM orders_s"))
     End Sub
 

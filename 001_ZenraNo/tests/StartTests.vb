@@ -47,15 +47,9 @@ Public Class StartTests
     <Fact>
     Public Sub WrongOrEmptyEntryIsRefusedAndTheWindowStays()
         Dim messages As New List(Of String)
-        Dim dismiss As Func(Of Boolean) = Function()
-                                             Dim m As String = MessageText()
-                                             If m Is Nothing Then Return False
-                                             messages.Add(m)
-                                             Return Answer(DialogResult.OK)
-                                         End Function
         Run(AddressOf Module1.Main,
-            SignIn("partner1", "pogresna"), dismiss,
-            SignIn("", ""), dismiss,
+            SignIn("partner1", "pogresna"), Reply(messages, DialogResult.OK),
+            SignIn("", ""), Reply(messages, DialogResult.OK),
             Function()
                 Dim f As frmLogin = Find(Of frmLogin)()
                 If f Is Nothing Then Return False

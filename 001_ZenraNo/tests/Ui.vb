@@ -26,23 +26,15 @@ Public Module Ui
         Return Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible AndAlso Not f.InvokeRequired)
     End Function
 
-    ''' <summary>The text of the message box that is shown, or Nothing.</summary>
-    Public Function MessageText() As String
-        Dim f As Form = MessageForm()
-        If f Is Nothing Then Return Nothing
-        Return f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-    End Function
-
-    ''' <summary>Answers the message box that is shown; False while none is.</summary>
-    Public Function Answer(result As DialogResult) As Boolean
-        Dim f As Form = MessageForm()
-        If f Is Nothing Then Return False
-        f.DialogResult = result
-        Return True
-    End Function
-
-    Private Function MessageForm() As Form
-        Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+    ''' <summary>A step that adds the text of the message box shown to shown and answers it.</summary>
+    Public Function Reply(shown As List(Of String), result As DialogResult) As Func(Of Boolean)
+        Return Function()
+                   Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
+                   If f Is Nothing Then Return False
+                   shown.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                   f.DialogResult = result
+                   Return True
+               End Function
     End Function
 
     ''' <summary>A private field or handler of the program's own classes.</summary>
