@@ -985,6 +985,8 @@ Public Class Form1
                 ' dialog for the selected row.
                 Dim s As New DataGridViewButtonCell
                 dr.Cells(2) = s
+                ' Mono inserts the new cell instead of replacing it: drop the old serial number cell.
+                If dr.Cells.Count > dgvPorudzbine.Columns.Count Then dr.Cells.RemoveAt(3)
             Next
 
         Catch ex As Exception

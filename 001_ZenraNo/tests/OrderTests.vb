@@ -78,7 +78,11 @@ Public Class OrderTests
         Assert.Equal("u radu", f.lblStatus.Text)
         Assert.Equal(FormatNumber(13440), f.lblIznos.Text)
         Assert.Equal("2", f.lblStavki.Text)
-        Assert.True(f.dgvPorudzbine.Rows(0).Cells("1m").Value)
+        Dim item As DataGridViewRow = f.dgvPorudzbine.Rows(0)
+        Assert.IsType(Of DataGridViewButtonCell)(item.Cells("serial_number"))
+        Assert.IsType(Of DataGridViewCheckBoxCell)(item.Cells("1m"))
+        Assert.True(item.Cells("1m").Value)
+        Assert.Equal(Color.FromArgb(255, 50, 196, 247), item.Cells("3m").Style.BackColor)
 
         f.dgvMasterPorudzbine.CurrentCell = f.dgvMasterPorudzbine.Rows(1).Cells(1)
         Assert.Equal(1, f.dgvPorudzbine.RowCount)
