@@ -18,6 +18,15 @@ Public Class StartTests
                End Function
     End Function
 
+    ''' <summary>Closes the sign-in window with its cancel button, which ends Sub Main.</summary>
+    Private Shared ReadOnly CloseSignIn As Func(Of Boolean) =
+        Function()
+            Dim f As frmLogin = Find(Of frmLogin)()
+            If f Is Nothing Then Return False
+            f.BeginInvoke(New Action(AddressOf f.Button1.PerformClick))
+            Return True
+        End Function
+
     <Fact>
     Public Sub SignInOpensForm1WithThePartnersDevicesAndSignOutReturnsToSignIn()
         Dim rows As Integer = -1
@@ -32,12 +41,7 @@ Public Class StartTests
                 f.BeginInvoke(New Action(AddressOf f.ToolStripButton3.PerformClick))
                 Return True
             End Function,
-            Function()
-                Dim f As frmLogin = Find(Of frmLogin)()
-                If f Is Nothing Then Return False
-                f.BeginInvoke(New Action(AddressOf f.Button1.PerformClick))
-                Return True
-            End Function)
+            CloseSignIn)
         Assert.Equal(2, rows)
         Assert.Equal("Partner Jedan DOO", toolbar)
         Assert.Equal("1#Partner Jedan DOO#partner1#Partner Jedan DOO, Beograd", sKorisnik)
@@ -50,12 +54,7 @@ Public Class StartTests
         Run(AddressOf Module1.Main,
             SignIn("partner1", "pogresna"), Reply(messages, DialogResult.OK),
             SignIn("", ""), Reply(messages, DialogResult.OK),
-            Function()
-                Dim f As frmLogin = Find(Of frmLogin)()
-                If f Is Nothing Then Return False
-                f.BeginInvoke(New Action(AddressOf f.Button1.PerformClick))
-                Return True
-            End Function)
+            CloseSignIn)
         Assert.Equal({"Pogrešno korisničko ime ili lozinka!", "Pogrešno korisničko ime ili lozinka!"}, messages)
         Assert.Equal("", sKorisnik)
     End Sub
