@@ -20,7 +20,7 @@ Module Module1
                     Dim UpdatePath As String = GetExePath()
                     If IsValidUri(UpdatePath) Then
                         Dim client As New MyWebClient
-                        client.OpenRead(UpdatePath)
+                        client.OpenRead(UpdatePath).Close()
                         Dim lastModifiedServer As Date = client.ResponseHeaders(HttpResponseHeader.LastModified)
                         If lastModifiedServer > dateCreated Then
 
@@ -35,10 +35,12 @@ Module Module1
                             Process.Start(My.Application.Info.DirectoryPath + "\ZenraNo.exe", New HillScoresEncrypter().Encrypt(Now().ToShortDateString))
                             Application.Exit()
                         End If
+                    Else
+                        Process.Start(My.Application.Info.DirectoryPath + "\ZenraNo.exe", New HillScoresEncrypter().Encrypt(Now().ToShortDateString))
                     End If
 
                 Catch ex As Exception
-
+                    Process.Start(My.Application.Info.DirectoryPath + "\ZenraNo.exe", New HillScoresEncrypter().Encrypt(Now().ToShortDateString))
                 End Try
 
             Else
@@ -48,7 +50,7 @@ Module Module1
                     Dim fInfo As New FileInfo("D:\Projekti\IntRaterCoNet\ZenraNo\bin\Debug\ZenraNo.exe")
                     Dim dateCreated = fInfo.LastWriteTime
                     Dim client As New MyWebClient
-                    client.OpenRead("http://updates.example/Oktan.dwn")
+                    client.OpenRead("http://updates.example/Oktan.dwn").Close()
                     Dim lastModifiedServer As Date = client.ResponseHeaders(HttpResponseHeader.LastModified)
                     If lastModifiedServer > dateCreated Then
 
@@ -73,13 +75,19 @@ Module Module1
 
     Private Sub OnDownloadComplete(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
 
-        If My.Computer.Name.ToLower().Contains("zmrd") Then
-            My.Computer.FileSystem.RenameFile("D:\Projekti\IntRaterCoNet\ZenraNo\bin\Debug\ZenraNo.exe", "ZenraNo." + CStr(Now.Ticks))
-            My.Computer.FileSystem.RenameFile("D:\Projekti\IntRaterCoNet\ZenraNo\bin\Debug\ZenraNo.wexe", "ZenraNo.exe")
+        ' The download went to the developer's folder only when no ZenraNo.exe stands beside Starter.
+        If Not File.Exists(My.Application.Info.DirectoryPath + "\ZenraNo.exe") Then
+            If e.Error Is Nothing AndAlso Not e.Cancelled Then
+                My.Computer.FileSystem.RenameFile("D:\Projekti\IntRaterCoNet\ZenraNo\bin\Debug\ZenraNo.exe", "ZenraNo." + CStr(Now.Ticks))
+                My.Computer.FileSystem.RenameFile("D:\Projekti\IntRaterCoNet\ZenraNo\bin\Debug\ZenraNo.wexe", "ZenraNo.exe")
+            End If
             Process.Start("D:\Projekti\IntRaterCoNet\ZenraNo\bin\Debug\ZenraNo.exe")
         Else
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath + "\ZenraNo.exe", "ZenraNo." + CStr(Now.Ticks))
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath + "\ZenraNo.wexe", "ZenraNo.exe")
+            ' A failed or cancelled download keeps the working ZenraNo.exe and starts it.
+            If e.Error Is Nothing AndAlso Not e.Cancelled Then
+                My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath + "\ZenraNo.exe", "ZenraNo." + CStr(Now.Ticks))
+                My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath + "\ZenraNo.wexe", "ZenraNo.exe")
+            End If
             Process.Start(My.Application.Info.DirectoryPath + "\ZenraNo.exe", New HillScoresEncrypter().Encrypt(Now().ToShortDateString))
         End If
 
@@ -122,10 +130,11 @@ Module Module1
             End If
 
             mPath = myset.Tables(0).AsEnumerable().ElementAtOrDefault(0).Item(0)
-            myconn.Dispose()
 
         Catch ex As Exception
 
+        Finally
+            myconn.Dispose()
         End Try
         Return mPath
     End Function

@@ -13,6 +13,8 @@ Public Class StarterTests
     Private ReadOnly listener As New HttpListener
     Private served As Byte()
     Private servedDate As Date
+    Private failDownload As Boolean
+    Private requests As Integer
 
     Public Sub New()
         TestDb.Reset()
@@ -36,8 +38,9 @@ Public Class StarterTests
         Try
             Do
                 Dim ctx As HttpListenerContext = listener.GetContext()
-                ' Each request on its own thread: Starter leaves its first response unread.
+                ' Each request on its own thread; with failDownload, every request after the first fails.
                 ThreadPool.QueueUserWorkItem(Sub()
+                                                 If failDownload AndAlso Interlocked.Increment(requests) > 1 Then ctx.Response.StatusCode = 500 : ctx.Response.Close() : Return
                                                  ctx.Response.Headers(HttpResponseHeader.LastModified) = servedDate.ToUniversalTime().ToString("R")
                                                  ctx.Response.OutputStream.Write(served, 0, served.Length)
                                                  ctx.Response.Close()
@@ -97,6 +100,27 @@ Public Class StarterTests
         Dim kept As String() = Directory.GetFiles(dir, "ZenraNo.*").Where(Function(f) Text.RegularExpressions.Regex.IsMatch(f, "ZenraNo\.\d+$")).ToArray()
         Assert.Single(kept)
         Assert.Equal(before, File.ReadAllBytes(kept(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedDownloadKeepsAndStartsTheWorkingZenraNo()
+        Dim exe As String = Path.Combine(dir, "ZenraNo.exe")
+        Dim before As Byte() = File.ReadAllBytes(exe)
+        served = before.Concat(New Byte() {1, 2, 3}).ToArray()
+        servedDate = Now.AddDays(1)
+        failDownload = True
+
+        Assert.EndsWith("ZenraNo.exe " & DateArgument, RunStarter())
+        Assert.Equal(before, File.ReadAllBytes(exe))
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAnUpdateAddressOrServerItStillStartsZenraNo()
+        TestDb.Exec("DELETE FROM predefinisano WHERE Naziv='ExePath'")
+        Assert.EndsWith("ZenraNo.exe " & DateArgument, RunStarter())
+
+        TestDb.Exec("INSERT INTO predefinisano VALUES ('ExePath', 'http://127.0.0.1:1/ZenraNo.exe')")
+        Assert.EndsWith("ZenraNo.exe " & DateArgument, RunStarter())
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
