@@ -681,7 +681,7 @@ Public Class Form1
         End If
 
         ' Creates the order header through the stored procedure. 0 means the call failed or gave
-        ' no id, and then no PNB is written.
+        ' no id, and then nothing more is written.
         Dim iOrderID As Integer = inSintetika()
 
 
@@ -727,6 +727,9 @@ Public Class Form1
 
             End Try
 
+        Else
+            MsgBox("Porudzbina nije kreirana!", MsgBoxStyle.Critical, "")
+            Exit Sub
         End If
 
         ' Per row, price and period come from the ticked checkbox. A row with no box ticked keeps
@@ -778,7 +781,7 @@ Public Class Form1
                     dbConn.Dispose()
                 End If
             Catch ex As Exception
-
+                MsgBox("Uredjaj " & dr.Cells("model").Value & " SN " & dr.Cells("serial_number").Value & " nije dodat u porudzbinu!", MsgBoxStyle.Critical, "")
             End Try
         Next
 
@@ -806,7 +809,7 @@ Public Class Form1
                     .CommandText = "usp_sintetika_edit"
                     .Parameters.AddWithValue("@action_in", 1)
                     .Parameters.AddWithValue("@P_ID", sKorisnik.Split("#")(0))
-                    .Parameters.Add("@lID", MySqlDbType.Int16)
+                    .Parameters.Add("@lID", MySqlDbType.Int32)
                     .Parameters("@lID").Direction = ParameterDirection.Output
                     .Parameters("@lID").Value = 0
                 End With
@@ -832,10 +835,14 @@ Public Class Form1
     End Sub
 
     Private Sub dgvMasterPorudzbine_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMasterPorudzbine.RowEnter
-        LoadMojePorudzbine()
+        LoadMojePorudzbine(e.RowIndex)
     End Sub
 
-    Public Sub LoadMojePorudzbine()
+    ''' <summary>
+    ''' Loads the items of the selected order, or of row iRow: RowEnter comes before the row entered
+    ''' is selected.
+    ''' </summary>
+    Public Sub LoadMojePorudzbine(Optional ByVal iRow As Integer = -1)
 
         Try
             Dim dbConn As New MySqlConnection(_MySQLCNN_donca)
@@ -860,7 +867,7 @@ Public Class Form1
                                    " where orders_a.orderid=@orderid"
                     ' Throws when no order row is selected. The outer Try then leaves the item
                     ' grid as it was.
-                    .Parameters.AddWithValue("@orderid", dgvMasterPorudzbine.SelectedRows(0).Cells(0).Value)
+                    .Parameters.AddWithValue("@orderid", If(iRow < 0, dgvMasterPorudzbine.SelectedRows(0), dgvMasterPorudzbine.Rows(iRow)).Cells(0).Value)
                 End With
                 Dim dbAdapter As New MySqlDataAdapter(dbCmd)
                 dbAdapter.Fill(ds, "StrucneSpreme")
@@ -1056,7 +1063,7 @@ Public Class Form1
 
             xPanel.Label1.Text = 0
             xPanel.iCnt = 0
-            xPanel.Recalc(dgvZakupci.RowCount, dgvZakupci.RowCount / 7)
+            xPanel.Recalc(iBroj, iBroj / 7)
 
 
         Catch ex As Exception

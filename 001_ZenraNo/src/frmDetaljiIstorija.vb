@@ -52,6 +52,7 @@ Public Class frmDetaljiIstorija
                 dgvDetails.Columns("Iznos").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 ResizeCols(dgvDetails)
             Catch ex As Exception
+                MsgBox("Istorija uredjaja nije ucitana!", MsgBoxStyle.Critical, "")
 
             End Try
         Catch ex As Exception

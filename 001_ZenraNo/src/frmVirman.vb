@@ -194,9 +194,9 @@ Public Class frmVirman
 
         yPos = 160
         leftMargin = 500
-        ' This needs the image made in Load. It is drawn at its on-screen size at x 500, with the
-        ' caption 10 below.
-        e.Graphics.DrawImage(PictureBox1.Image, leftMargin, yPos, PictureBox1.Width, PictureBox1.Height)
+        ' The image made in Load, if the QR code was made, is drawn at its on-screen size at x 500,
+        ' with the caption 10 below.
+        If PictureBox1.Image IsNot Nothing Then e.Graphics.DrawImage(PictureBox1.Image, leftMargin, yPos, PictureBox1.Width, PictureBox1.Height)
         Dim stringFormat = New StringFormat()
         stringFormat.Alignment = StringAlignment.Center
         stringFormat.LineAlignment = StringAlignment.Center

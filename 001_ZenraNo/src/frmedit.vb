@@ -99,8 +99,9 @@ Public Class frmedit
                 With b
                     .Connection = a
                     .CommandType = CommandType.Text
-                    .CommandText = "Update Details set Name=@Name where model=@model and serial_number=@serial_number,@partnerid,@licenseperiod,@licensevalidfrom)"
-                    .Parameters.AddWithValue("@model", cmbTip.SelectedText)
+                    .CommandText = "Update details set Name=@Name where model=@model and serial_number=@serial_number"
+                    .Parameters.AddWithValue("@Name", TextBox2.Text)
+                    .Parameters.AddWithValue("@model", cmbTip.Text)
                     .Parameters.AddWithValue("@serial_number", TextBox1.Text)
                     .Parameters.AddWithValue("@partnerid", iPartner)
                     .Parameters.AddWithValue("@licenseperiod", ComboBox1.Text.Split(" "c)(0))
@@ -158,11 +159,14 @@ Public Class frmedit
             b.Dispose()
             a.Close()
             a.Dispose()
+            ' A serial with no earlier registration keeps no licence data of the serial before.
+            lblBE.Tag = ""
+            lblPIB.Tag = ""
             If (V.Tables(0).Rows.Count <> 0) Then
                 DateTimePicker1.Value = CDate(V.Tables(0)(0).Item(0))
                 DateTimePicker1.Enabled = False
                 ' A NULL licencevalidto turns into "", and CDate then throws. In that case neither
-                ' tag is set, so the period tag also stays as it was.
+                ' tag is set, so both stay empty.
                 Try
                     lblBE.Tag = CDate(V.Tables(0)(0).Item(1).ToString())
                     lblPIB.Tag = TDV(V.Tables(0)(0).Item(2).ToString())
@@ -200,6 +204,9 @@ Public Class frmedit
                     Dim DA As New MySqlDataAdapter(b)
                     DA.Fill(V, "StrucneSpreme")
                     DA.Dispose()
+                    b.Dispose()
+                    a.Close()
+                    a.Dispose()
                     ' If details has no matching row, indexing row 0 throws and the catch hides
                     ' both panels. The picker keeps whatever ImaUDevices set.
                     Label7.Text = CDate(V.Tables(0)(0).Item(0)).ToShortDateString
@@ -211,9 +218,6 @@ Public Class frmedit
                     DateTimePicker1.Value = CDate(V.Tables(0)(0).Item("Fiscalization_date").ToString)
                     DateTimePicker1.Enabled = False
                     Panel3.Visible = True
-                    b.Dispose()
-                    a.Close()
-                    a.Dispose()
                 End If
 
             Catch ex As Exception

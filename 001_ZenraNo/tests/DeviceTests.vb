@@ -154,6 +154,32 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub ASerialWithoutLicenceDataTakesNoneFromTheSerialBefore()
+        Dim frm As New frmedit With {.iPartner = 1}
+        frm.Show()
+        frm.cmbTip.Text = "DP150MX"
+        frm.TextBox1.Text = "123456"
+        frm.TextBox1.Text = "654321"
+        Run(Sub() frm.cmdSave.PerformClick(), Reply(New List(Of String), DialogResult.OK))
+        frm.Close()
+        frm.Dispose()
+        Assert.Equal("1|", TestDb.Exec("SELECT CONCAT(licenseperiod, '|', IFNULL(licencevalidto, '')) FROM devices WHERE serial_number='654321'"))
+    End Sub
+
+    <Fact>
+    Public Sub LockedModeSavesTheBuyersName()
+        Dim frm As New frmedit With {.iMODE = 1}
+        frm.Show()
+        frm.cmbTip.Text = "WP50MX"
+        frm.TextBox1.Text = "234567"
+        frm.TextBox2.Text = "Novi kupac"
+        frm.cmdSave.PerformClick()
+        frm.Close()
+        frm.Dispose()
+        Assert.Equal("Novi kupac", TestDb.Exec("SELECT Name FROM details WHERE serial_number='234567'"))
+    End Sub
+
+    <Fact>
     Public Sub LicenceStartsOnTheFirstOfTheNextMonth()
         Dim frm As New frmedit
         frm.Show()

@@ -16,7 +16,7 @@ Public Class OrderTests
     End Sub
 
     ''' <summary>Partner 1 ticks DP150MX 3m (2850) and WP50MX 12m (10200) and clicks "Kreiraj porudžbinu".</summary>
-    Private Function Order(answer As DialogResult) As String()
+    Private Function Order(answer As DialogResult, ParamArray more() As Func(Of Boolean)) As String()
         f = OpenForm1()
         f.ToolStripButton1.PerformClick()
         For Each dr As DataGridViewRow In f.dgvZakupci.Rows
@@ -27,13 +27,13 @@ Public Class OrderTests
         Settle(Function() CType(Field(f, "xPanel"), ctrlPanel2).Label1.Text = "2")
         Dim shown As String() = Nothing
         Run(Sub() f.Button1.PerformClick(),
-            Function()
-                Dim m As frmMsg = Find(Of frmMsg)()
-                If m Is Nothing Then Return False
-                shown = {m.lblBroj.Text, m.lblIznos.Text, m.lblOsnovica.Text, m.lblPDV.Text}
-                m.BeginInvoke(New Action(AddressOf If(answer = DialogResult.Yes, m.cmdSave, m.Button1).PerformClick))
-                Return True
-            End Function)
+            New Func(Of Boolean)() {Function()
+                                       Dim m As frmMsg = Find(Of frmMsg)()
+                                       If m Is Nothing Then Return False
+                                       shown = {m.lblBroj.Text, m.lblIznos.Text, m.lblOsnovica.Text, m.lblPDV.Text}
+                                       m.BeginInvoke(New Action(AddressOf If(answer = DialogResult.Yes, m.cmdSave, m.Button1).PerformClick))
+                                       Return True
+                                   End Function}.Concat(more).ToArray())
         Return shown
     End Function
 
@@ -46,6 +46,21 @@ Public Class OrderTests
         Assert.Same(f.TabPage3, f.TabControl1.SelectedTab)
         Assert.Equal(1, f.dgvMasterPorudzbine.RowCount)
         Assert.Equal(FormatNumber(15660), f.lblIznos.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OrderIdsPast16BitsKeepTheirLinesAndAFailedHeaderStopsTheOrder()
+        TestDb.Exec("ALTER TABLE orders_s AUTO_INCREMENT = 40000")
+        Order(DialogResult.Yes)
+        Assert.EndsWith("40000L1", TestDb.Exec("SELECT PNB FROM orders_s WHERE orderid=40000"))
+        Assert.Equal(2L, TestDb.Exec("SELECT COUNT(*) FROM orders_a WHERE orderid=40000"))
+
+        f.Close()
+        TestDb.Exec("DROP PROCEDURE usp_sintetika_edit")
+        Dim shown As New List(Of String)
+        Order(DialogResult.Yes, Reply(shown, DialogResult.OK))
+        Assert.Equal({"Porudzbina nije kreirana!"}, shown)
+        Assert.Equal(2L, TestDb.Exec("SELECT COUNT(*) FROM orders_a"))
     End Sub
 
     <Fact>
@@ -88,6 +103,10 @@ Public Class OrderTests
         Assert.Equal(1, f.dgvPorudzbine.RowCount)
         Assert.Equal("placeno", f.lblStatus.Text)
         Assert.Equal(FormatNumber(3420), f.lblIznos.Text)
+
+        ' RowEnter as Windows raises it, while the row left is still the selected one.
+        CallPrivate(f, "dgvMasterPorudzbine_RowEnter", f.dgvMasterPorudzbine, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("u radu", f.lblStatus.Text)
     End Sub
 
     <Fact>

@@ -9,8 +9,11 @@ Public Module Ui
     Public Sub Run(start As Action, ParamArray steps() As Func(Of Boolean))
         Dim i As Integer = 0
         Dim t As New Timer With {.Interval = 100}
+        Dim until As Date = Now.AddSeconds(30)
         AddHandler t.Tick, Sub()
                                If i < steps.Length AndAlso steps(i)() Then i += 1
+                               ' A dialog that no step answers is cancelled in the end, so the test fails and does not hang.
+                               If Now > until Then Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList().ForEach(Sub(x) x.DialogResult = DialogResult.Cancel)
                            End Sub
         t.Start()
         Try
