@@ -1,6 +1,6 @@
 Imports ZenraNo
 
-''' <summary>Jobs 2-6 and 11-14: the device pages of Form1 for partner 1 (DP150MX period 3, WP50MX period 12).</summary>
+''' <summary>The device pages of Form1 for partner 1 (DP150MX period 3, WP50MX period 12).</summary>
 Public Class DeviceTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 Imports ZenraNo
 
-''' <summary>Jobs 7-10: create an order, the orders page, device history, payment slip.</summary>
+''' <summary>Create an order, the orders page, device history, payment slip.</summary>
 Public Class OrderTests
     Implements IDisposable
 

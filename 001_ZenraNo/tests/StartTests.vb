@@ -1,6 +1,6 @@
 Imports ZenraNo
 
-''' <summary>Job 1 and 15: sign in, Form1, sign out.</summary>
+''' <summary>Sign in, Form1, sign out.</summary>
 Public Class StartTests
     Public Sub New()
         TestDb.Reset()

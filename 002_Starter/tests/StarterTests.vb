@@ -3,7 +3,7 @@ Imports System.Net
 Imports System.Threading
 
 ''' <summary>
-''' Jobs 16 and 17: Starter.exe run as a user runs it, beside ZenraNo.exe in a folder of its own,
+''' Starter.exe run as a user runs it, beside ZenraNo.exe in a folder of its own,
 ''' with the update address in predefinisano pointing at a local HTTP server.
 ''' </summary>
 Public Class StarterTests
