@@ -22,7 +22,7 @@ Public Class Form1
 
     Dim gCene As DataTable
     Dim TableLayout2 As New TableLayoutPanel
-    Dim x As New SplashScreen1
+    Dim oSplash As New SplashScreen1
 
     Public Sub New()
         MyBase.New()
@@ -366,9 +366,9 @@ Public Class Form1
 
     End Sub
 
-    Public Sub munem()
+    Public Sub ShowSplash()
 
-        x.ShowDialog()
+        oSplash.ShowDialog()
 
     End Sub
 
@@ -389,7 +389,7 @@ Public Class Form1
         ' throw.
         System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
 
-        Dim trd As New Threading.Thread(AddressOf munem)
+        Dim trd As New Threading.Thread(AddressOf ShowSplash)
         trd.Start()
 
         InitializeComboUsers(tsUsers.ComboBox, "")
@@ -441,7 +441,7 @@ Public Class Form1
         ' loading.
         AddHandler tsUsers.SelectedIndexChanged, AddressOf tsUsers_SelectedIndexChanged
 
-        x.Hide()
+        oSplash.Hide()
         Me.WindowState = FormWindowState.Maximized
 
 
