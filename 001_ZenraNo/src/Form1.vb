@@ -742,9 +742,9 @@ Public Class Form1
             For iX As Integer = 8 + ipom To 8 + ipom + 3
                 If dr.Cells(iX).Value Then
 
-                    Dim gMode As Object = (dr.Cells("model").Value & " " & dgvZakupci.Columns(iX).HeaderText.Replace("m", ""))
+                    Dim sProdid As String = dr.Cells("model").Value & " " & dgvZakupci.Columns(iX).HeaderText.Replace("m", "")
 
-                    iCena = oCene(gMode)
+                    iCena = oCene(sProdid)
                     iPeriod = CInt(dgvZakupci.Columns(iX).HeaderText.Replace("m", ""))
 
                 End If
@@ -1115,7 +1115,7 @@ Public Class Form1
 
             End If
 
-            Dim Sproid As String = ""
+            Dim sProdid As String = ""
             dNewSum = 0
             iNewKorisnika = 0
 
@@ -1127,10 +1127,10 @@ Public Class Form1
                 For iX As Integer = 8 + ipom To 8 + ipom + 3
                     If dr.Cells(iX).Value Then
 
-                        Sproid = dr.Cells("model").Value & " " & dgvZakupci.Columns(iX).HeaderText.Replace("m", "")
+                        sProdid = dr.Cells("model").Value & " " & dgvZakupci.Columns(iX).HeaderText.Replace("m", "")
 
-                        dNewSum += IIf(dr.Cells(iX).Value, oCene(Sproid), 0)
-                        iNewKorisnika += IIf(dr.Cells(iX).Value, 1, 0)
+                        dNewSum += oCene(sProdid)
+                        iNewKorisnika += 1
 
                         Try
                             ' ROK is the hidden copy of the stored expiry. The shown expiry is
