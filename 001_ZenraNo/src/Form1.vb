@@ -695,10 +695,9 @@ Public Class Form1
 
             Dim iPNB As Decimal = sPNB.Replace("-", "").Replace(" ", "") & "00"
 
-            Dim iMOD As String = ""
             ' The check value always lies between 2 and 98, and the "00" format keeps a leading
             ' zero, so 3 is written as "03".
-            iMOD = Convert.ToInt32(98 - (iPNB Mod 97)).ToString("00".Trim) & iOrderID & "L" & 1
+            Dim iMOD As String = Convert.ToInt32(98 - (iPNB Mod 97)).ToString("00") & iOrderID & "L" & 1
 
             Try
                 Dim dbConn As New MySqlConnection(_MySQLCNN_donca)

@@ -66,13 +66,13 @@ Public Class ctrlPanel2
                     If CDbl(Label1.Text) < CDbl(iCnt) Then
                         Timer1.Stop()
                         Label1.Text = FormatNumber(iCnt)
-                        iSteep = CInt(iPomSteep)
+                        iSteep = iPomSteep
                     End If
                 Else
                     If CDbl(Label1.Text) > CDbl(iCnt) Then
                         Timer1.Stop()
                         Label1.Text = FormatNumber(iCnt)
-                        iSteep = CInt(iPomSteep)
+                        iSteep = iPomSteep
                     End If
                 End If
 
@@ -84,14 +84,14 @@ Public Class ctrlPanel2
                     If CDbl(Label1.Text) < CDbl(iCnt) Then
                         Timer1.Stop()
                         Label1.Text = iCnt
-                        iSteep = CInt(iPomSteep)
+                        iSteep = iPomSteep
                     End If
 
                 Else
                     If CDbl(Label1.Text) > CDbl(iCnt) Then
                         Timer1.Stop()
                         Label1.Text = iCnt
-                        iSteep = CInt(iPomSteep)
+                        iSteep = iPomSteep
                     End If
                 End If
 
@@ -102,7 +102,7 @@ Public Class ctrlPanel2
                 If CDbl(Label1.Text) > CDbl(iCnt) Then
                     Timer1.Stop()
                     Label1.Text = iCnt
-                    iSteep = CInt(iPomSteep)
+                    iSteep = iPomSteep
                 End If
         End Select
 

@@ -62,7 +62,7 @@ Public Class frmVirman
             ' The payload is pipe-separated. The account loses its dashes. The amount has two
             ' decimals, no grouping and a comma, so 1234.5 becomes "I:RSD1234,50". S: reads the
             ' tag set in DetaljiNaloga, and RO: puts model 97 before POZIV2_2.
-            bmp = encoder.Encode("K:PR|V:01|C:1|R:" & ZIRO2.Text.Replace("-", "") & "|N:" & PRIMAOC_2.Text & "|I:RSD" & FormatNumber(TDV(IZNOS.Text), 2, TriState.False, TriState.False, TriState.False).ToString().Replace(".", ",") & "|P:" & NAZIV_2.Text & "|SF:" & sSifraPlacanja & "|S:" & SVRHA_2.Tag & "|RO:97" & POZIV2_2.Text)
+            bmp = encoder.Encode("K:PR|V:01|C:1|R:" & ZIRO2.Text.Replace("-", "") & "|N:" & PRIMAOC_2.Text & "|I:RSD" & FormatNumber(TDV(IZNOS.Text), 2, TriState.False, TriState.False, TriState.False).Replace(".", ",") & "|P:" & NAZIV_2.Text & "|SF:" & sSifraPlacanja & "|S:" & SVRHA_2.Tag & "|RO:97" & POZIV2_2.Text)
             PictureBox1.Image = bmp
             ' The old image is deleted so the save below writes a fresh file.
             File.Delete(My.Application.Info.DirectoryPath & "/1q.png")

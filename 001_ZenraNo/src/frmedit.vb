@@ -236,9 +236,9 @@ Public Class frmedit
         ' day moves to the first of the next month. For example, the 15th becomes the 1st of the
         ' following month, and a day in December rolls over to the next January.
         If (DateTimePicker1.Value.Day = 1) Then
-            Label8.Text = CDate(DateTimePicker1.Value.ToShortDateString).AddMonths(0).ToShortDateString
+            Label8.Text = DateTimePicker1.Value.ToShortDateString
         Else
-            Label8.Text = CDate(New Date(DateTimePicker1.Value.Year, DateTimePicker1.Value.Month, 1)).AddMonths(1).ToShortDateString()
+            Label8.Text = New Date(DateTimePicker1.Value.Year, DateTimePicker1.Value.Month, 1).AddMonths(1).ToShortDateString()
         End If
     End Sub
 End Class
