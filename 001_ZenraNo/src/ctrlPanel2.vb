@@ -13,7 +13,7 @@ Public Class ctrlPanel2
     Dim iPomSteep As Integer = CInt(iSteep)
 
 
-    Private Sub ctrlPanel_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctrlPanel2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Select Case iTip
             Case 1

@@ -12,14 +12,14 @@ Public Class frmDetaljiIstorija
         Try
             Try
 
-                Dim MySQLCNN_log = New MySqlConnection(_MySQLCNN_donca)
-                MySQLCNN_log.Open()
+                Dim dbConn = New MySqlConnection(_MySQLCNN_donca)
+                dbConn.Open()
                 Dim ds As New DataSet
-                If MySQLCNN_log.State = ConnectionState.Open Then
+                If dbConn.State = ConnectionState.Open Then
 
                     Dim Command As New MySqlCommand
                     With Command
-                        .Connection = MySQLCNN_log
+                        .Connection = dbConn
                         .CommandType = CommandType.Text
                         .CommandText = "SELECT " & _
                                         "concat(convert(orders_s.orderid,CHAR(1000)) ,' od ' , date_format(date(orders_s.orderdatetime),'%d.%m.%Y')) as Porudzbina ," & _
@@ -36,8 +36,8 @@ Public Class frmDetaljiIstorija
                     Data.Dispose()
                     Command.Dispose()
 
-                    MySQLCNN_log.Close()
-                    MySQLCNN_log.Dispose()
+                    dbConn.Close()
+                    dbConn.Dispose()
                 End If
 
                 Dim DT As DataTable

@@ -162,34 +162,34 @@ Public Class frmVirman
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim leftMargin As Integer = 20
         Dim yPos As Integer = 10
-        Dim arialmala As Font = New Font("Tahoma", 9)
-        Dim arialbig As Font = New Font("Tahoma", 12)
+        Dim smallFont As Font = New Font("Tahoma", 9)
+        Dim bigFont As Font = New Font("Tahoma", 12)
 
-        e.Graphics.DrawString(Label3.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(NAZIV_2.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label3.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(NAZIV_2.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
         yPos = yPos + 50
-        e.Graphics.DrawString(Label4.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(SVRHA_2.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label4.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(SVRHA_2.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
         yPos = yPos + 50
-        e.Graphics.DrawString(Label5.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(PRIMAOC_2.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label5.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(PRIMAOC_2.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
         yPos = yPos + 50
-        e.Graphics.DrawString("iznos", arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(FormatNumber(IZNOS.Text, -1), arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString("iznos", smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(FormatNumber(IZNOS.Text, -1), bigFont, Brushes.Black, leftMargin, yPos + 20)
 
 
         yPos = yPos + 50
-        e.Graphics.DrawString(Label10.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(ZIRO1.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label10.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(ZIRO1.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
         yPos = yPos + 50
-        e.Graphics.DrawString(Label14.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(POZIV1_1.Text & " " & POZIV1_2.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label14.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(POZIV1_1.Text & " " & POZIV1_2.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
         yPos = yPos + 50
-        e.Graphics.DrawString(Label12.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(ZIRO2.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label12.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(ZIRO2.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
         yPos = yPos + 50
-        e.Graphics.DrawString(Label15.Text, arialmala, Brushes.Black, leftMargin, yPos)
-        e.Graphics.DrawString(POZIV2_1.Text & " " & POZIV2_2.Text, arialbig, Brushes.Black, leftMargin, yPos + 20)
+        e.Graphics.DrawString(Label15.Text, smallFont, Brushes.Black, leftMargin, yPos)
+        e.Graphics.DrawString(POZIV2_1.Text & " " & POZIV2_2.Text, bigFont, Brushes.Black, leftMargin, yPos + 20)
 
 
         yPos = 160
@@ -202,6 +202,6 @@ Public Class frmVirman
         stringFormat.LineAlignment = StringAlignment.Center
         yPos = yPos + PictureBox1.Height + 10
         Dim textRectangle = New Rectangle(leftMargin, yPos, PictureBox1.Width, 20)
-        e.Graphics.DrawString(Label1.Text, arialmala, Brushes.Black, textRectangle, stringFormat)
+        e.Graphics.DrawString(Label1.Text, smallFont, Brushes.Black, textRectangle, stringFormat)
     End Sub
 End Class

@@ -119,7 +119,7 @@ Public Class frmedit
 
     End Sub
 
-    Private Sub frmMsg_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmedit_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         InitializeComboModels(cmbTip, "")
 
         If (iMODE = 0) Then
