@@ -35,15 +35,13 @@ Public Class frmedit
                 MsgBox("Proverite format serijskog broja!", MsgBoxStyle.Critical, "")
                 Exit Sub
             End If
-            Dim a As New MySqlConnection(_MySQLCNN_donca)
+            Dim dbConn As New MySqlConnection(_MySQLCNN_donca)
             Dim i As Integer
-            Dim lsp As Long
-            a.Open()
-            Dim V As New DataSet
-            If a.State = ConnectionState.Open Then
-                Dim b As New MySqlCommand
-                With b
-                    .Connection = a
+            dbConn.Open()
+            If dbConn.State = ConnectionState.Open Then
+                Dim dbCmd As New MySqlCommand
+                With dbCmd
+                    .Connection = dbConn
                     .CommandType = CommandType.Text
                     .CommandText = "Insert into devices(model,serial_number,partnerid,licenseperiod,licensevalidfrom,licencevalidto) values(@model,@serial_number,@partnerid,@licenseperiod,@licensevalidfrom,@licensevalidto)"
                     .Parameters.AddWithValue("@model", cmbTip.Text)
@@ -75,8 +73,7 @@ Public Class frmedit
                 ' data.
                 lblBE.Tag = ""
                 lblPIB.Tag = ""
-                i = b.ExecuteNonQuery
-                lsp = b.LastInsertedId
+                i = dbCmd.ExecuteNonQuery
                 If i = 1 Then
                     MsgBox("Uredjaj " + cmbTip.Text + " SN " + TextBox1.Text + " uspešno dodat!", MsgBoxStyle.Information, "")
                     TextBox1.Text = ""
@@ -84,20 +81,18 @@ Public Class frmedit
                     MsgBox("Uredjaj " + cmbTip.Text + " SN " + TextBox1.Text + " nije dodat!", MsgBoxStyle.Critical, "")
 
                 End If
-                b.Dispose()
-                a.Close()
+                dbCmd.Dispose()
+                dbConn.Close()
             End If
         End If
 
         If (iMODE = 1) Then
-            Dim a As New MySqlConnection(_MySQLCNN_donca)
-            Dim lsp As Long
-            a.Open()
-            Dim V As New DataSet
-            If a.State = ConnectionState.Open Then
-                Dim b As New MySqlCommand
-                With b
-                    .Connection = a
+            Dim dbConn As New MySqlConnection(_MySQLCNN_donca)
+            dbConn.Open()
+            If dbConn.State = ConnectionState.Open Then
+                Dim dbCmd As New MySqlCommand
+                With dbCmd
+                    .Connection = dbConn
                     .CommandType = CommandType.Text
                     .CommandText = "Update details set Name=@Name where model=@model and serial_number=@serial_number"
                     .Parameters.AddWithValue("@Name", TextBox2.Text)
@@ -110,10 +105,9 @@ Public Class frmedit
 
                 End With
 
-                b.ExecuteNonQuery()
-                lsp = b.LastInsertedId
-                b.Dispose()
-                a.Close()
+                dbCmd.ExecuteNonQuery()
+                dbCmd.Dispose()
+                dbConn.Close()
             End If
         End If
 
@@ -139,13 +133,13 @@ Public Class frmedit
 
     Public Function ImaUDevices()
 
-        Dim a As New MySqlConnection(_MySQLCNN_donca)
-        a.Open()
-        Dim V As New DataSet
-        If a.State = ConnectionState.Open Then
-            Dim b As New MySqlCommand
-            With b
-                .Connection = a
+        Dim dbConn As New MySqlConnection(_MySQLCNN_donca)
+        dbConn.Open()
+        Dim ds As New DataSet
+        If dbConn.State = ConnectionState.Open Then
+            Dim dbCmd As New MySqlCommand
+            With dbCmd
+                .Connection = dbConn
                 .CommandType = CommandType.Text
                 ' Ordering by id makes row 0 the earliest registration of this model and serial.
                 .CommandText = "SELECT licensevalidfrom,licencevalidto,licenseperiod from devices where model=@model and serial_number=@serial_number order by id"
@@ -153,23 +147,23 @@ Public Class frmedit
                 .Parameters.AddWithValue("@serial_number", TextBox1.Text)
 
             End With
-            Dim DA As New MySqlDataAdapter(b)
-            DA.Fill(V, "StrucneSpreme")
-            DA.Dispose()
-            b.Dispose()
-            a.Close()
-            a.Dispose()
+            Dim dbAdapter As New MySqlDataAdapter(dbCmd)
+            dbAdapter.Fill(ds, "StrucneSpreme")
+            dbAdapter.Dispose()
+            dbCmd.Dispose()
+            dbConn.Close()
+            dbConn.Dispose()
             ' A serial with no earlier registration keeps no licence data of the serial before.
             lblBE.Tag = ""
             lblPIB.Tag = ""
-            If (V.Tables(0).Rows.Count <> 0) Then
-                DateTimePicker1.Value = CDate(V.Tables(0)(0).Item(0))
+            If (ds.Tables(0).Rows.Count <> 0) Then
+                DateTimePicker1.Value = CDate(ds.Tables(0)(0).Item(0))
                 DateTimePicker1.Enabled = False
                 ' A NULL licencevalidto turns into "", and CDate then throws. In that case neither
                 ' tag is set, so both stay empty.
                 Try
-                    lblBE.Tag = CDate(V.Tables(0)(0).Item(1).ToString())
-                    lblPIB.Tag = TDV(V.Tables(0)(0).Item(2).ToString())
+                    lblBE.Tag = CDate(ds.Tables(0)(0).Item(1).ToString())
+                    lblPIB.Tag = TDV(ds.Tables(0)(0).Item(2).ToString())
                 Catch ex As Exception
 
                 End Try
@@ -188,34 +182,34 @@ Public Class frmedit
                 ' overwrites the picker value set here.
                 Call ImaUDevices()
 
-                Dim a As New MySqlConnection(_MySQLCNN_donca)
-                a.Open()
-                Dim V As New DataSet
-                If a.State = ConnectionState.Open Then
-                    Dim b As New MySqlCommand
-                    With b
-                        .Connection = a
+                Dim dbConn As New MySqlConnection(_MySQLCNN_donca)
+                dbConn.Open()
+                Dim ds As New DataSet
+                If dbConn.State = ConnectionState.Open Then
+                    Dim dbCmd As New MySqlCommand
+                    With dbCmd
+                        .Connection = dbConn
                         .CommandType = CommandType.Text
                         .CommandText = "SELECT DATE_FORMAT(fiscalization_date,'%d.%m.%y'),SAM,Bon,splitMe(details.name) as Name,Tax_number,Last_connection_time,Fiscalization_date from details where model=@model and serial_number=@serial_number"
                         .Parameters.AddWithValue("@model", cmbTip.Text)
                         .Parameters.AddWithValue("@serial_number", TextBox1.Text)
 
                     End With
-                    Dim DA As New MySqlDataAdapter(b)
-                    DA.Fill(V, "StrucneSpreme")
-                    DA.Dispose()
-                    b.Dispose()
-                    a.Close()
-                    a.Dispose()
+                    Dim dbAdapter As New MySqlDataAdapter(dbCmd)
+                    dbAdapter.Fill(ds, "StrucneSpreme")
+                    dbAdapter.Dispose()
+                    dbCmd.Dispose()
+                    dbConn.Close()
+                    dbConn.Dispose()
                     ' If details has no matching row, indexing row 0 throws and the catch hides
                     ' both panels. The picker keeps whatever ImaUDevices set.
-                    Label7.Text = CDate(V.Tables(0)(0).Item(0)).ToShortDateString
+                    Label7.Text = CDate(ds.Tables(0)(0).Item(0)).ToShortDateString
                     Panel1.Visible = True
-                    lblBE.Text = V.Tables(0)(0).Item("SAM")
-                    lblPIB.Text = V.Tables(0)(0).Item("Tax_number")
-                    lblNaziv.Text = V.Tables(0)(0).Item("Name")
-                    lblPoslednjRacun.Text = (V.Tables(0)(0).Item("Bon") & " " & V.Tables(0)(0).Item("Last_connection_time").ToString()).ToString.Trim()
-                    DateTimePicker1.Value = CDate(V.Tables(0)(0).Item("Fiscalization_date").ToString)
+                    lblBE.Text = ds.Tables(0)(0).Item("SAM")
+                    lblPIB.Text = ds.Tables(0)(0).Item("Tax_number")
+                    lblNaziv.Text = ds.Tables(0)(0).Item("Name")
+                    lblPoslednjRacun.Text = (ds.Tables(0)(0).Item("Bon") & " " & ds.Tables(0)(0).Item("Last_connection_time").ToString()).ToString.Trim()
+                    DateTimePicker1.Value = CDate(ds.Tables(0)(0).Item("Fiscalization_date").ToString)
                     DateTimePicker1.Enabled = False
                     Panel3.Visible = True
                 End If
