@@ -108,8 +108,6 @@ Public Class Form1
                 .Connection = dbConn
                 .CommandType = CommandType.Text
 
-                Dim bAdmin As Boolean = False
-
                 ' EEEE is the stored expiry moved forward by the licence period, e.g.
                 ' licenseperiod 3 gives three months after licencevalidto. ROK duplicates
                 ' licencevalidto so the original expiry survives when the grid value is
@@ -158,10 +156,7 @@ Public Class Form1
 
     Public Sub flow1()
 
-        Dim inIndex As Integer = 0
         Dim inRow As Integer = 0
-
-        Dim rnd As New Random
 
         FlowLayoutPanel1.Controls.Clear()
         Dim ukupnoUredjaja As Integer = 0
@@ -233,8 +228,6 @@ Public Class Form1
         gCene = ds.Tables(0)
 
         Dim dtModels As DataTable = CreateModelsDS.Tables(0)
-
-        Dim iPeriod As Integer = 1
 
         For Each dr As DataRow In ds.Tables(0).Rows
 
@@ -528,26 +521,26 @@ Public Class Form1
 
             For Each dr As DataGridViewRow In dgvZakupci.Rows
                 Try
-                    Dim iOsetiK As Integer = 8 + ipom
+                    Dim iCol As Integer = 8 + ipom
 
                     ' The device's current licence period picks which checkbox cell is coloured.
                     ' Button2 later reads that colour back as the marker for renewing at the
-                    ' current period. Other periods set iOsetiK to -1 and nothing is coloured.
+                    ' current period. Other periods set iCol to -1 and nothing is coloured.
                     Select Case dr.Cells("licenseperiod").Value.ToString
                         Case "1"
-                            iOsetiK = iOsetiK + 0
+                            iCol = iCol + 0
                         Case "3"
-                            iOsetiK = iOsetiK + 1
+                            iCol = iCol + 1
                         Case "6"
-                            iOsetiK = iOsetiK + 2
+                            iCol = iCol + 2
                         Case "12"
-                            iOsetiK = iOsetiK + 3
+                            iCol = iCol + 3
                         Case Else
-                            iOsetiK = -1
+                            iCol = -1
                     End Select
 
-                    If iOsetiK > 0 Then
-                        dr.Cells(iOsetiK).Style.BackColor = Color.FromArgb(255, 50, 196, 247)
+                    If iCol > 0 Then
+                        dr.Cells(iCol).Style.BackColor = Color.FromArgb(255, 50, 196, 247)
                     End If
                 Catch ex As Exception
 
@@ -1202,7 +1195,6 @@ Public Class Form1
             With dbCmd
                 .Connection = dbConn
                 .CommandType = CommandType.Text
-                Dim bAdmin As Boolean = True
 
                 .CommandText = "SELECT orders_s.orderid,concat(convert(orders_s.orderid,CHAR(1000)) ,' ' , partnerlogin.FullName) as racun from orders_s " &
                 " INNER JOIN partnerlogin ON orders_s.partnerid=partnerlogin.partnerid " & sSQL & " order by orders_s.orderid desc"
@@ -1244,7 +1236,6 @@ Public Class Form1
             With dbCmd
                 .Connection = dbConn
                 .CommandType = CommandType.Text
-                Dim bAdmin As Boolean
                 If bIsAdminOn = True Then
                     .CommandText = "SELECT orders_s.orderid,concat(convert(orders_s.orderid,CHAR(1000)) ,' ' , partnerlogin.FullName) as racun ,orderstatus,PNB from orders_s " &
                     " INNER JOIN partnerlogin ON orders_s.partnerid=partnerlogin.partnerid " & sSQL & " order by orders_s.orderid desc"
