@@ -114,17 +114,17 @@ Module Module1
             myconn.Open()
             If myconn.State = ConnectionState.Open Then
 
-                Dim SQLstr As New MySqlCommand
-                With SQLstr
+                Dim MyCommand As New MySqlCommand
+                With MyCommand
                     .Connection = myconn
                     .CommandType = CommandType.Text
                     .CommandText = "SELECT Vrednost from predefinisano where Naziv='ExePath'"
                 End With
 
-                Dim MyAdapter As New MySqlDataAdapter(SQLstr)
+                Dim MyAdapter As New MySqlDataAdapter(MyCommand)
                 MyAdapter.Fill(myset, "StrucneSpreme")
                 MyAdapter.Dispose()
-                SQLstr.Dispose()
+                MyCommand.Dispose()
                 myconn.Close()
 
             End If
